@@ -1,5 +1,5 @@
 Imports MySql.Data.MySqlClient
-Module SysModule
+Public Module SysModule
 #Region "Global Data struct"
     Public sAccess, sLinkDoc As String
     Public sLoginOk As Boolean = False
