@@ -80,7 +80,7 @@ Public Class DialogTests
                                    f.Close()
                                End If
                            End Sub
-        t.Start()
+        AddHandler f.Shown, Sub() t.Start()
         f.ShowDialog()
         t.Dispose()
         Return focused
