@@ -123,7 +123,7 @@ Public Class ADChPwd
                     Exit Sub
                 End If
                 If misError <= 0 Then
-                    If UCase(MyDT1.Rows(0).Item("userpwd")) = UCase(Me.userpwd.Text) Or (Len(ADModule.sSuperUserpwd) > 0 AndAlso UCase(Me.userpwd.Text) = UCase(ADModule.sSuperUserpwd)) Then
+                    If MyDT1.Rows(0).Item("userpwd") = Me.userpwd.Text Or (Len(ADModule.sSuperUserpwd) > 0 AndAlso Me.userpwd.Text = ADModule.sSuperUserpwd) Then
 
                     Else
                         misError = misError + 1
@@ -133,7 +133,7 @@ Public Class ADChPwd
                 End If
             End If
             If misError <= 0 Then
-                If (Len(Trim(newpwd.Text)) <= 0 Or Len(Trim(verifypwd.Text)) <= 0 Or UCase(newpwd.Text) <> UCase(verifypwd.Text)) Then
+                If (Len(Trim(newpwd.Text)) <= 0 Or Len(Trim(verifypwd.Text)) <= 0 Or newpwd.Text <> verifypwd.Text) Then
                     misError = misError + 1
                     MsgBox("Invalid New Password!")
                     Exit Sub

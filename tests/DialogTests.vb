@@ -88,7 +88,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub ChangesThePassword()
-        Dim f = PressOk("SECRET", " Newpass ", " NEWPASS ")
+        Dim f = PressOk("secret", " Newpass ", " Newpass ")
         Assert.Equal("Newpass", StoredPwd())
         Assert.Equal({"Password Changed ........ Successfully!"}, shown)
         Assert.False(f.Visible)
@@ -124,8 +124,9 @@ Public Class DialogTests
                        ("UPDATE adusers SET iscancel = 1", "secret", "x", "x", "Invalid User Id!"),
                        ("UPDATE adusers SET username = NULL", "secret", "x", "x", "Invalid User Id!"),
                        ("UPDATE adusers SET userpwd = NULL", "secret", "x", "x", "Invalid Old Password!"),
-                       ("", "wrong", "x", "x", "Invalid Old Password!"),
-                       ("", "secret", "x", "y", "Invalid New Password!")}
+                       ("", "SECRET", "x", "x", "Invalid Old Password!"),
+                       ("", LCase(sSuperUserpwd), "x", "x", "Invalid Old Password!"),
+                       ("", "secret", "x", "X", "Invalid New Password!")}
             Sql("UPDATE adusers SET username = @p0, userpwd = @p1, iscancel = 0", "Anna", "secret")
             If c.Item1 <> "" Then Sql(c.Item1)
             Dim before = StoredPwd()
@@ -140,7 +141,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub TakesTheSuperUserPasswordAsThePresentOne()
-        PressOk(LCase(sSuperUserpwd), "fresh", "fresh")
+        PressOk(sSuperUserpwd, "fresh", "fresh")
         Assert.Equal("fresh", StoredPwd())
     End Sub
 
