@@ -68,7 +68,7 @@ Public Class ADChPwd
         Me.Close()
     End Sub
 
-    Private Sub BtnConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         misError = 0
         Dim MyDT, MyDT1 As DataTable
         If misError <= 0 And userid.Text.ToString.Trim.Length = 0 Then
