@@ -11,7 +11,7 @@ Public Class ADChPwd
         Select Case keyPressed
             Case Keys.Enter
 
-                Select Case Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Select Case Me.ActiveControl.GetType.Name.ToUpper
                     Case "TextBox".ToUpper
                         SendKeys.Send("{tab}")
                         Return True
@@ -40,7 +40,7 @@ Public Class ADChPwd
         Dim sComponentName As String = Me.GetType().Assembly.GetName().Name
         sComponentName = sComponentName & ".dll"
 
-        Dim verInfo As Object
+        Dim verInfo As FileVersionInfo
         If System.IO.File.Exists(sComponentPath & "\" & sComponentName) Then
             verInfo = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & sComponentName)
             sLoadedFileVersion = verInfo.FileVersion.ToString()
@@ -71,24 +71,24 @@ Public Class ADChPwd
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         misError = 0
         Dim MyDT, MyDT1 As DataTable
-        If misError <= 0 And userid.Text.ToString.Trim.Length = 0 Then
+        If misError <= 0 And userid.Text.Trim.Length = 0 Then
             misError = misError + 1
-            MsgBox("Must Enter Valid User ID", MsgBoxStyle.Exclamation, CType(Me.Text.ToString, String))
+            MsgBox("Must Enter Valid User ID", MsgBoxStyle.Exclamation, Me.Text)
         End If
 
-        If misError <= 0 And userpwd.Text.ToString.Trim.Length = 0 Then
+        If misError <= 0 And userpwd.Text.Trim.Length = 0 Then
             misError = misError + 1
-            MsgBox("Must Enter Valid Password", MsgBoxStyle.Exclamation, CType(Me.Text.ToString, String))
+            MsgBox("Must Enter Valid Password", MsgBoxStyle.Exclamation, Me.Text)
         End If
 
-        If misError <= 0 And newpwd.Text.ToString.Trim.Length = 0 Then
+        If misError <= 0 And newpwd.Text.Trim.Length = 0 Then
             misError = misError + 1
-            MsgBox("Must Enter New Password", MsgBoxStyle.Exclamation, CType(Me.Text.ToString, String))
+            MsgBox("Must Enter New Password", MsgBoxStyle.Exclamation, Me.Text)
         End If
 
-        If misError <= 0 And verifypwd.Text.ToString.Trim.Length = 0 Then
+        If misError <= 0 And verifypwd.Text.Trim.Length = 0 Then
             misError = misError + 1
-            MsgBox("Please re-enter New Password", MsgBoxStyle.Exclamation, CType(Me.Text.ToString, String))
+            MsgBox("Please re-enter New Password", MsgBoxStyle.Exclamation, Me.Text)
         End If
 
         If misError > 0 Then
